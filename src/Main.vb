@@ -79,7 +79,7 @@ Public Class Main
             iendRow = CInt(strEndRow) - CInt(strStartRow) + 1
         Else
             strStartRow = CStr(CInt(NC0.Value))
-            strEndRow = CStr(CInt(NC0.Value + NC1.Value))
+            strEndRow = CStr(CInt(NC1.Value))
             iIsEnv = "a"
             ' The destination spans columns A through IV, the 256 columns of an .xls sheet.
             iIsEnv1 = "iv"
@@ -99,7 +99,7 @@ Public Class Main
                         ' per file), file 0 fills A4:P10 and file 1 fills A11:P17.
                         xlsApp.ActiveSheet.range(iIsEnv & (CInt(strStartRow) + iRow * iendRow).ToString & ":" & iIsEnv1 & (CInt(strEndRow) + iRow * iendRow).ToString).value = xlsApp1.ActiveSheet.range(TB0.Text & ":" & TB1.Text).value
                     Else
-                        xlsApp.ActiveSheet.range(iIsEnv & (CInt(strStartRow) + iRow * iendRow).ToString & ":" & iIsEnv1 & (CInt(strEndRow) + iRow * iendRow).ToString).value = xlsApp1.ActiveSheet.range(TB0.Text & ":" & TB1.Text).value
+                        xlsApp.ActiveSheet.range(iIsEnv & (CInt(strStartRow) + iRow * iendRow).ToString & ":" & iIsEnv1 & (CInt(strEndRow) + iRow * iendRow).ToString).value = xlsApp1.ActiveSheet.range(iIsEnv & strStartRow & ":" & iIsEnv1 & strEndRow).value
                     End If
                     xlsApp1.Workbooks.Close()
                     xlsApp1.DisplayAlerts = False
