@@ -44,13 +44,11 @@ Public Class Workbooks
         End Get
     End Property
 
-    Public Function Open(ByVal Filename As String) As Workbook
+    Public Sub Open(ByVal Filename As String)
         Using stream As New FileStream(Filename, FileMode.Open, FileAccess.Read)
-            Dim book As New Workbook(New HSSFWorkbook(stream))
-            opened.Add(book)
-            Return book
+            opened.Add(New Workbook(New HSSFWorkbook(stream)))
         End Using
-    End Function
+    End Sub
 
     Public Sub Close()
         opened.Clear()

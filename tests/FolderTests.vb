@@ -1,10 +1,5 @@
 Public Class FolderTests
 
-    Private Shared Sub ChooseFolder(ByVal main As Main, ByVal folder As String)
-        main.FolderBrowserDialog1.SelectedPath = folder
-        ClickThrough(main.BtnFindDir)
-    End Sub
-
     <Fact>
     Public Sub ChoosingAFolderListsItsWorkbooksAndCopiesTheFirstAsTemplate()
         Dim folder = NewFolder()

@@ -9,8 +9,7 @@ Public Class MergeTests
             MakeBook(Path.Combine(folder, tag & ".xls"), tag)
         Next
         Dim main = OpenMain()
-        main.FolderBrowserDialog1.SelectedPath = folder
-        ClickThrough(main.BtnFindDir)
+        ChooseFolder(main, folder)
         Return main
     End Function
 

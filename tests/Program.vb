@@ -29,6 +29,12 @@ Friend Module Program
         End Using
     End Sub
 
+    ''' <summary>选择文件夹, answering its dialog with the folder.</summary>
+    Sub ChooseFolder(ByVal main As Main, ByVal folder As String)
+        main.FolderBrowserDialog1.SelectedPath = folder
+        ClickThrough(main.BtnFindDir)
+    End Sub
+
     Function NewFolder() As String
         Return Directory.CreateDirectory(Path.Combine(Path.GetTempPath, Path.GetRandomFileName)).FullName
     End Function

@@ -1,6 +1,6 @@
 Namespace My.Resources
 
-    '此类是由 StronglyTypedResourceBuilder 类的同一形式写成的强类型资源类。
+    '强类型资源模块：按名称读取 Resources.resx 中的图片。
     <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), _
      Global.Microsoft.VisualBasic.HideModuleNameAttribute()> _
     Friend Module Resources
