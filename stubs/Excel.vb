@@ -40,7 +40,7 @@ Public Class Workbooks
 
     Friend ReadOnly Property Active As Workbook
         Get
-            Return If(opened.Count = 0, Nothing, opened(opened.Count - 1))
+            Return opened.LastOrDefault
         End Get
     End Property
 
