@@ -3,8 +3,8 @@ Imports System.ComponentModel
 Public Class MergeTests
 
     ''' <summary>A window with a folder of workbooks a, b and c chosen; the list holds them in the folder's order.</summary>
-    Private Shared Function ChooseBooks(ByRef folder As String) As Main
-        folder = NewFolder()
+    Private Shared Function ChooseBooks() As Main
+        Dim folder = NewFolder()
         For Each tag In {"a", "b", "c"}
             MakeBook(Path.Combine(folder, tag & ".xls"), tag)
         Next
@@ -26,8 +26,8 @@ Public Class MergeTests
 
     <Fact>
     Public Sub ByCellRangeStacksEachFilesBlockBelowTheTemplateRows()
-        Dim folder As String = Nothing
-        Using main = ChooseBooks(folder)
+        Using main = ChooseBooks()
+            Dim folder = main.TBDir.Text
             main.TB1.Text = "P5"
             Assert.Equal({"完成"}, Merge(main))
             Dim t = Tags(main)
@@ -46,8 +46,8 @@ Public Class MergeTests
 
     <Fact>
     Public Sub ByRowsCopiesTheChosenRowsOverAllColumns()
-        Dim folder As String = Nothing
-        Using main = ChooseBooks(folder)
+        Using main = ChooseBooks()
+            Dim folder = main.TBDir.Text
             main.RBLine.Checked = True
             main.NC0.Value = 2
             main.NC1.Value = 3
@@ -64,8 +64,8 @@ Public Class MergeTests
 
     <Fact>
     Public Sub WithoutTemplateNothingIsMerged()
-        Dim folder As String = Nothing
-        Using main = ChooseBooks(folder)
+        Using main = ChooseBooks()
+            Dim folder = main.TBDir.Text
             File.Delete(Path.Combine(folder, "模板.xls"))
             Dim captions As New List(Of String)
             ClickThrough(main.BtnTotal, Sub(dialog) captions.Add(dialog.Text))
@@ -77,8 +77,8 @@ Public Class MergeTests
 
     <Fact>
     Public Sub AFileThatIsNotAWorkbookIsLoggedAndTheOthersMerged()
-        Dim folder As String = Nothing
-        Using main = ChooseBooks(folder)
+        Using main = ChooseBooks()
+            Dim folder = main.TBDir.Text
             File.WriteAllText(main.LBFiles.Items(1).ToString, "not a workbook")
             Merge(main)
             Dim t = Tags(main)
