@@ -14,12 +14,12 @@ Public Class Main
             LBFiles.Items.AddRange(strFiles)
             ' The template and the summary sit in the same folder and match *.xls, so they are
             ' dropped from the list to keep them out of the merge.
-            LBFiles.Items.Remove(TBDir.Text & "\模板.xls")
-            LBFiles.Items.Remove(TBDir.Text & "\数据汇总结果.xls")
-            If strFiles.Length > 0 Then
-                ' The first workbook found is copied as the template, overwriting any older copy,
+            LBFiles.Items.Remove(Path.Combine(TBDir.Text, "模板.xls"))
+            LBFiles.Items.Remove(Path.Combine(TBDir.Text, "数据汇总结果.xls"))
+            If LBFiles.Items.Count > 0 Then
+                ' The first workbook listed is copied as the template, overwriting any older copy,
                 ' so the summary keeps the sources' layout.
-                File.Copy(strFiles(0), TBDir.Text & "\模板.xls", True)
+                File.Copy(LBFiles.Items(0).ToString, TBDir.Text & "\模板.xls", True)
             End If
         End If
 
@@ -39,6 +39,7 @@ Public Class Main
 
         Dim iRow As Integer
         Dim iendRow As Integer
+        Dim iMerged As Integer
         Dim iIsEnv As String, iIsEnv1 As String
 
         Dim strStartRow As String, strEndRow As String
@@ -53,6 +54,8 @@ Public Class Main
             xlsApp.Workbooks.Open(TBDir.Text & "\" & "模板.xls")
         Else
             MsgBox("未找到""模板.xls""文件，应用程序未能成功自动创建""模板.xls""文件，请将手动创建模板文件数据合并文件夹。", MsgBoxStyle.OkOnly, "未找到汇总模板文件")
+            xlsApp.Quit()
+            xlsApp1.Quit()
             xlsApp = Nothing
             xlsApp1 = Nothing
             Return
@@ -103,8 +106,8 @@ Public Class Main
                     End If
                     xlsApp1.Workbooks.Close()
                     xlsApp1.DisplayAlerts = False
-                    xlsApp1.Quit()
                     sWText.WriteLine("√" & (4 + iRow).ToString & "：" & LBFiles.Items(iRow).ToString)
+                    iMerged += 1
                     LBFiles.SelectedIndex = iRow
                 Catch ex As Exception
                     Beep()
@@ -117,12 +120,13 @@ Public Class Main
         sWText.WriteLine("==============================================")
         sWText.Close()
 
+        xlsApp1.Quit()
         xlsApp1 = Nothing
         ' This stops Excel from prompting when an earlier summary file is overwritten.
         xlsApp.DisplayAlerts = False
         xlsApp.ActiveWorkbook.SaveAs(TBDir.Text & "\数据汇总结果.xls")
 
-        MsgBox("操作完成，本目录下共有 " & LBFiles.Items.Count.ToString & " 个文件，合并记录数 " & (LBFiles.Items.Count * iendRow).ToString & " 条" & "（每文件仅复制" + iendRow.ToString + "条有效数据）！", MsgBoxStyle.OkOnly, "完成")
+        MsgBox("操作完成，本目录下共有 " & LBFiles.Items.Count.ToString & " 个文件，合并记录数 " & (iMerged * iendRow).ToString & " 条" & "（每文件仅复制" + iendRow.ToString + "条有效数据）！", MsgBoxStyle.OkOnly, "完成")
 
         xlsApp.Visible = True
         xlsApp.Workbooks.Close()

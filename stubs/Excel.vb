@@ -30,13 +30,16 @@ Public Class Application
         End Get
     End Property
 
+    ''' <summary>Ends this Excel: it opens no workbook after that.</summary>
     Public Sub Quit()
         Workbooks.Close()
+        Workbooks.HasQuit = True
     End Sub
 End Class
 
 Public Class Workbooks
     Private ReadOnly opened As New List(Of Workbook)
+    Friend HasQuit As Boolean
 
     Friend ReadOnly Property Active As Workbook
         Get
@@ -45,6 +48,7 @@ Public Class Workbooks
     End Property
 
     Public Sub Open(ByVal Filename As String)
+        If HasQuit Then Throw New InvalidOperationException("Excel has quit.")
         Using stream As New FileStream(Filename, FileMode.Open, FileAccess.Read)
             opened.Add(New Workbook(New HSSFWorkbook(stream)))
         End Using

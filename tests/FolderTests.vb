@@ -5,6 +5,9 @@ Public Class FolderTests
         Dim folder = NewFolder()
         MakeBook(Path.Combine(folder, "a.xls"), "a")
         MakeBook(Path.Combine(folder, "b.xls"), "b")
+        ' A template and a summary left by an earlier run stay out of the list.
+        MakeBook(Path.Combine(folder, "模板.xls"), "old")
+        MakeBook(Path.Combine(folder, "数据汇总结果.xls"), "old")
         Using main = OpenMain()
             ChooseFolder(main, folder)
             Assert.Equal(folder, main.TBDir.Text)
