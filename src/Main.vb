@@ -38,9 +38,9 @@ Public Class Main
 
 
         Dim iRow As Integer
-        Dim iendRow As Integer
+        Dim iRowsPerFile As Integer
         Dim iMerged As Integer
-        Dim iIsEnv As String, iIsEnv1 As String
+        Dim strStartCol As String, strEndCol As String
 
         Dim strStartRow As String, strEndRow As String
         Dim strFile As String = TBDir.Text & "\Log.txt"
@@ -72,21 +72,21 @@ Public Class Main
         '开始确定要合并的数据在表中的行列号
         If RBCell.Checked Then
             ' Only digits are kept, so "A4" yields row "4". The letters left over become the
-            ' column in iIsEnv.
+            ' column in strStartCol.
             strStartRow = System.Text.RegularExpressions.Regex.Replace(TB0.Text, "\D", "")
             strEndRow = System.Text.RegularExpressions.Regex.Replace(TB1.Text, "\D", "")
-            iIsEnv = Strings.Left(TB0.Text, TB0.Text.Length - strStartRow.Length)
-            iIsEnv1 = Strings.Left(TB1.Text, TB1.Text.Length - strEndRow.Length)
+            strStartCol = Strings.Left(TB0.Text, TB0.Text.Length - strStartRow.Length)
+            strEndCol = Strings.Left(TB1.Text, TB1.Text.Length - strEndRow.Length)
             ' Rows per file, which is also the step between blocks. A4 to P10 gives 10 - 4 + 1 =
             ' 7.
-            iendRow = CInt(strEndRow) - CInt(strStartRow) + 1
+            iRowsPerFile = CInt(strEndRow) - CInt(strStartRow) + 1
         Else
             strStartRow = CStr(CInt(NC0.Value))
             strEndRow = CStr(CInt(NC1.Value))
-            iIsEnv = "a"
+            strStartCol = "a"
             ' The destination spans columns A through IV, the 256 columns of an .xls sheet.
-            iIsEnv1 = "iv"
-            iendRow = CInt(NC1.Value - NC0.Value) + 1
+            strEndCol = "iv"
+            iRowsPerFile = CInt(NC1.Value - NC0.Value) + 1
         End If
 
         ' This needs at least one item. BtnTotal is enabled only when the list is not empty.
@@ -100,9 +100,9 @@ Public Class Main
                     If RBCell.Checked Then
                         ' Each file's block goes below the previous one. With A4:P10 (seven rows
                         ' per file), file 0 fills A4:P10 and file 1 fills A11:P17.
-                        xlsApp.ActiveSheet.range(iIsEnv & (CInt(strStartRow) + iRow * iendRow).ToString & ":" & iIsEnv1 & (CInt(strEndRow) + iRow * iendRow).ToString).value = xlsApp1.ActiveSheet.range(TB0.Text & ":" & TB1.Text).value
+                        xlsApp.ActiveSheet.range(strStartCol & (CInt(strStartRow) + iRow * iRowsPerFile).ToString & ":" & strEndCol & (CInt(strEndRow) + iRow * iRowsPerFile).ToString).value = xlsApp1.ActiveSheet.range(TB0.Text & ":" & TB1.Text).value
                     Else
-                        xlsApp.ActiveSheet.range(iIsEnv & (CInt(strStartRow) + iRow * iendRow).ToString & ":" & iIsEnv1 & (CInt(strEndRow) + iRow * iendRow).ToString).value = xlsApp1.ActiveSheet.range(iIsEnv & strStartRow & ":" & iIsEnv1 & strEndRow).value
+                        xlsApp.ActiveSheet.range(strStartCol & (CInt(strStartRow) + iRow * iRowsPerFile).ToString & ":" & strEndCol & (CInt(strEndRow) + iRow * iRowsPerFile).ToString).value = xlsApp1.ActiveSheet.range(strStartCol & strStartRow & ":" & strEndCol & strEndRow).value
                     End If
                     xlsApp1.Workbooks.Close()
                     xlsApp1.DisplayAlerts = False
@@ -126,7 +126,7 @@ Public Class Main
         xlsApp.DisplayAlerts = False
         xlsApp.ActiveWorkbook.SaveAs(TBDir.Text & "\数据汇总结果.xls")
 
-        MsgBox("操作完成，本目录下共有 " & LBFiles.Items.Count.ToString & " 个文件，合并记录数 " & (iMerged * iendRow).ToString & " 条" & "（每文件仅复制" + iendRow.ToString + "条有效数据）！", MsgBoxStyle.OkOnly, "完成")
+        MsgBox("操作完成，本目录下共有 " & LBFiles.Items.Count.ToString & " 个文件，合并记录数 " & (iMerged * iRowsPerFile).ToString & " 条" & "（每文件仅复制" + iRowsPerFile.ToString + "条有效数据）！", MsgBoxStyle.OkOnly, "完成")
 
         xlsApp.Visible = True
         xlsApp.Workbooks.Close()
