@@ -37,14 +37,14 @@ Public Class Main
         Dim xlsApp1 As New Excel.Application
 
 
-        Dim iRow As Integer
+        Dim iFile As Integer
         Dim iRowsPerFile As Integer
         Dim iMerged As Integer
         Dim strStartCol As String, strEndCol As String
 
         Dim strStartRow As String, strEndRow As String
-        Dim strFile As String = TBDir.Text & "\Log.txt"
-        Dim Fi As New IO.FileInfo(strFile)
+        Dim strLogFile As String = TBDir.Text & "\Log.txt"
+        Dim Fi As New IO.FileInfo(strLogFile)
 
 
         xlsApp.Visible = False
@@ -91,30 +91,30 @@ Public Class Main
 
         ' This needs at least one item. BtnTotal is enabled only when the list is not empty.
         LBFiles.SelectedIndex = 0
-        For iRow = 0 To LBFiles.Items.Count - 1
-            If File.Exists(LBFiles.Items(iRow).ToString) Then
+        For iFile = 0 To LBFiles.Items.Count - 1
+            If File.Exists(LBFiles.Items(iFile).ToString) Then
                 Try
-                    xlsApp1.Workbooks.Open(LBFiles.Items(iRow).ToString)
+                    xlsApp1.Workbooks.Open(LBFiles.Items(iFile).ToString)
                     xlsApp1.Worksheets(1).Activate()
 
                     If RBCell.Checked Then
                         ' Each file's block goes below the previous one. With A4:P10 (seven rows
                         ' per file), file 0 fills A4:P10 and file 1 fills A11:P17.
-                        xlsApp.ActiveSheet.range(strStartCol & (CInt(strStartRow) + iRow * iRowsPerFile).ToString & ":" & strEndCol & (CInt(strEndRow) + iRow * iRowsPerFile).ToString).value = xlsApp1.ActiveSheet.range(TB0.Text & ":" & TB1.Text).value
+                        xlsApp.ActiveSheet.range(strStartCol & (CInt(strStartRow) + iFile * iRowsPerFile).ToString & ":" & strEndCol & (CInt(strEndRow) + iFile * iRowsPerFile).ToString).value = xlsApp1.ActiveSheet.range(TB0.Text & ":" & TB1.Text).value
                     Else
-                        xlsApp.ActiveSheet.range(strStartCol & (CInt(strStartRow) + iRow * iRowsPerFile).ToString & ":" & strEndCol & (CInt(strEndRow) + iRow * iRowsPerFile).ToString).value = xlsApp1.ActiveSheet.range(strStartCol & strStartRow & ":" & strEndCol & strEndRow).value
+                        xlsApp.ActiveSheet.range(strStartCol & (CInt(strStartRow) + iFile * iRowsPerFile).ToString & ":" & strEndCol & (CInt(strEndRow) + iFile * iRowsPerFile).ToString).value = xlsApp1.ActiveSheet.range(strStartCol & strStartRow & ":" & strEndCol & strEndRow).value
                     End If
                     xlsApp1.Workbooks.Close()
                     xlsApp1.DisplayAlerts = False
-                    sWText.WriteLine("√" & (4 + iRow).ToString & "：" & LBFiles.Items(iRow).ToString)
+                    sWText.WriteLine("√" & (4 + iFile).ToString & "：" & LBFiles.Items(iFile).ToString)
                     iMerged += 1
-                    LBFiles.SelectedIndex = iRow
+                    LBFiles.SelectedIndex = iFile
                 Catch ex As Exception
                     Beep()
-                    sWText.WriteLine("×" & (4 + iRow).ToString & "：" & LBFiles.Items(iRow).ToString)
+                    sWText.WriteLine("×" & (4 + iFile).ToString & "：" & LBFiles.Items(iFile).ToString)
                 End Try
             End If
-            ToolStripProgressBar1.Value = iRow
+            ToolStripProgressBar1.Value = iFile
         Next
 
         sWText.WriteLine("==============================================")
