@@ -8,7 +8,7 @@ Public Class Main
         LBFiles.Items.Clear()
 
         If (Not String.IsNullOrEmpty(FolderBrowserDialog1.SelectedPath)) Then
-            TBDir.Text = FolderBrowserDialog1.SelectedPath.ToString
+            TBDir.Text = FolderBrowserDialog1.SelectedPath
             Dim strFiles As String()
             strFiles = Directory.GetFiles(TBDir.Text, "*.xls")
             LBFiles.Items.AddRange(strFiles)
@@ -50,8 +50,8 @@ Public Class Main
         xlsApp.Visible = False
         xlsApp1.Visible = False
 
-        If File.Exists(TBDir.Text & "\" & "模板.xls") Then
-            xlsApp.Workbooks.Open(TBDir.Text & "\" & "模板.xls")
+        If File.Exists(TBDir.Text & "\模板.xls") Then
+            xlsApp.Workbooks.Open(TBDir.Text & "\模板.xls")
         Else
             MsgBox("未找到""模板.xls""文件，应用程序未能成功自动创建""模板.xls""文件，请将手动创建模板文件数据合并文件夹。", MsgBoxStyle.OkOnly, "未找到汇总模板文件")
             xlsApp.Quit()
